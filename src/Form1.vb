@@ -25,9 +25,8 @@ Public Class Form1
     Private Sub btnnext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnext.Click
         Dim CurrentPage As Integer
         Dim TotalPage As Integer
-        ' Implicit conversion from text: an empty box, as before any book is opened, raises
-        ' InvalidCastException.
-        CurrentPage = txtcurrent.Text
+        ' Val reads a box without a number, as before any book is opened, as page 0.
+        CurrentPage = Val(txtcurrent.Text)
         TotalPage = AxImageViewer1.GetTotalPage
         'Go to the next page
         If (CurrentPage < TotalPage) Then
@@ -45,7 +44,7 @@ Public Class Form1
     Private Sub btnprev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnprev.Click
         Dim CurrentPage As Integer
         Dim TotalPage As Integer
-        CurrentPage = txtcurrent.Text
+        CurrentPage = Val(txtcurrent.Text)
         TotalPage = AxImageViewer1.GetTotalPage
         'Go to the previous page
         If (CurrentPage > 1) Then
@@ -74,7 +73,7 @@ Public Class Form1
         Dim result As Boolean = False
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             'Export the current page to text file
-            result = AxImageViewer1.PDFExportText(SaveFileDialog1.FileName, txtcurrent.Text, 0)
+            result = AxImageViewer1.PDFExportText(SaveFileDialog1.FileName, Val(txtcurrent.Text), 0)
             ' A False result shows no message.
             If result = True Then
                 MessageBox.Show("Export text completed")

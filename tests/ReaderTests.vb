@@ -120,6 +120,13 @@ Public Class ReaderTests
         form.txtcurrent.Text = "12"
         Click(form.btnnext)
         AssertPage(3, "Page three")
+        ' A page box that holds no number reads as page 0.
+        form.txtcurrent.Text = ""
+        Click(form.btnprev)
+        AssertPage(0, "")
+        form.txtcurrent.Text = "x"
+        Click(form.btnnext)
+        AssertPage(1, "Page one")
     End Sub
 
     <Test>
@@ -134,10 +141,12 @@ Public Class ReaderTests
     <Test>
     Public Sub ExportOfAPageOutsideTheBookWritesNothing()
         OpenBook()
-        form.txtcurrent.Text = "99"
-        Export()
-        Assert.That(answered, [Is].EqualTo({"Save"}))
-        Assert.That(File.Exists(ExportFile), [Is].False)
+        For Each page As String In {"99", ""}
+            form.txtcurrent.Text = page
+            Export()
+            Assert.That(answered, [Is].EqualTo({"Save"}))
+            Assert.That(File.Exists(ExportFile), [Is].False)
+        Next
     End Sub
 End Class
 
