@@ -43,9 +43,7 @@ Public Class Form1
 
     Private Sub btnprev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnprev.Click
         Dim CurrentPage As Integer
-        Dim TotalPage As Integer
         CurrentPage = Val(txtcurrent.Text)
-        TotalPage = AxImageViewer1.GetTotalPage
         'Go to the previous page
         If (CurrentPage > 1) Then
             CurrentPage = CurrentPage - 1
